@@ -1,0 +1,78 @@
+Imports System.Windows.Forms
+
+Module Module3
+    ''' <summary>
+    ''' Writes four input files, one value per line, then starts TERMST.exe; the order of PrintLine
+    ''' calls fixes each file's layout.
+    ''' </summary>
+    Sub CFFN()
+        Dim i As Short, wstr As String
+        Dim w1 As Object
+        Dim tsd2 As Object
+        Err.Clear()
+        i = FreeFile()
+        wstr = "c:\nf51"
+        ' Output mode replaces any earlier file with this run's values.
+        FileOpen(i, wstr, OpenMode.Output)
+        PrintLine(i, vl511)
+        PrintLine(i, vl512)
+        PrintLine(i, vl513)
+        PrintLine(i, vl514)
+        PrintLine(i, vl515)
+        PrintLine(i, vl516)
+        PrintLine(i, vl517)
+        FileClose(i)
+
+        i = FreeFile()
+        wstr = "c:\nf3"
+        FileOpen(i, wstr, OpenMode.Output)
+        PrintLine(i, vl31)
+        PrintLine(i, vl32)
+        PrintLine(i, vl33)
+        PrintLine(i, vl34)
+        PrintLine(i, vl35)
+        PrintLine(i, vl36)
+        PrintLine(i, vl37)
+        PrintLine(i, vl38)
+        FileClose(i)
+
+        i = FreeFile()
+        wstr = "c:\nf6"
+        FileOpen(i, wstr, OpenMode.Output)
+        PrintLine(i, vl61)
+        PrintLine(i, vl62)
+        PrintLine(i, vl63)
+        PrintLine(i, vl64)
+        PrintLine(i, vl65)
+        PrintLine(i, vl66)
+        PrintLine(i, vl67)
+        FileClose(i)
+
+        i = FreeFile()
+        wstr = "c:\nfis"
+        FileOpen(i, wstr, OpenMode.Output)
+        PrintLine(i, is1)
+        PrintLine(i, il1)
+        PrintLine(i, il2)
+        PrintLine(i, il3)
+        PrintLine(i, il4)
+        FileClose(i)
+
+        w1 = 1
+        tsd2 = Timer
+        Do While Timer < (tsd2 + w1)
+            Application.DoEvents()
+        Loop
+        w1 = Timer
+
+        ' Shell returns at once; the one-second pause after it does not wait for the solver to
+        ' finish.
+        Shell(My.Application.Info.DirectoryPath & "\TERMST_Resource\TERMST.exe", AppWinStyle.MinimizedFocus)
+        w1 = 1
+        tsd2 = Timer
+        Do While Timer < (tsd2 + w1)
+            Application.DoEvents()
+        Loop
+        w1 = Timer
+    End Sub
+End Module
