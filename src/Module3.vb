@@ -1,4 +1,4 @@
-Imports System.Windows.Forms
+Imports Microsoft.VisualBasic
 
 Module Module3
     ''' <summary>

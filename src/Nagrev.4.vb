@@ -461,7 +461,7 @@ Partial Class Nagrev
     Private Sub HelpToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpToolStripButton.Click
         ' Shell returns the process ID of the started notepad, and the handler does not wait for
         ' it.
-        Dim RetVal As Object = Shell("notepad " + My.Application.Info.DirectoryPath + "\termst_Resource\Помощь.txt", AppWinStyle.NormalFocus)
+        Dim RetVal As Object = Shell("notepad " + My.Application.Info.DirectoryPath + "\TERMST_Resource\Помощь.txt", AppWinStyle.NormalFocus)
     End Sub
 End Class
 

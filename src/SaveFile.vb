@@ -2,7 +2,7 @@ Module SaveFile
     Public Sub SaveFileProc(FileName)
         Dim FileNumber As Short = FreeFile()
         ' Output mode creates the file or overwrites an existing one.
-        FileOpen(FileNumber, FileName, OpenMode.Output)
+        FileOpen(FileNumber, ExistingCase(FileName), OpenMode.Output)
 
         ' Indexes are stored 1-based: the first item writes 1, and a list with nothing selected
         ' (SelectedIndex -1) writes 0.
@@ -41,4 +41,22 @@ Module SaveFile
         ' Closing flushes buffered output and frees the file number.
         FileClose(FileNumber)
     End Sub
+
+    ''' <summary>
+    ''' The path in the letter case that the file system holds, as Windows finds a file whatever
+    ''' the case: Save takes the path from the window title, where it stands upper-cased.
+    ''' </summary>
+    Private Function ExistingCase(ByVal FileName As String) As String
+        Dim path As String = IO.Path.GetPathRoot(FileName)
+        For Each part As String In FileName.Substring(path.Length).Split("/"c, "\"c)
+            Dim folder As String = If(path = "", ".", path), name As String = part
+            If Not IO.File.Exists(IO.Path.Combine(folder, part)) And Not IO.Directory.Exists(IO.Path.Combine(folder, part)) And IO.Directory.Exists(folder) Then
+                For Each entry As String In IO.Directory.GetFileSystemEntries(folder)
+                    If String.Equals(IO.Path.GetFileName(entry), part, StringComparison.OrdinalIgnoreCase) Then name = IO.Path.GetFileName(entry)
+                Next
+            End If
+            path = IO.Path.Combine(path, name)
+        Next
+        Return path
+    End Function
 End Module
