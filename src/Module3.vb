@@ -1,4 +1,4 @@
-Imports Microsoft.VisualBasic
+Imports Microsoft.VisualBasic.DateAndTime
 
 Module Module3
     ''' <summary>

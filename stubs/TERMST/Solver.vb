@@ -74,11 +74,14 @@ Module Solver
         If kind = 3 Then current = Sm * Math.Sqrt((F(thetaAllowed) - F(thetaStart)) / duration)
         If kind = 4 Then joule = B
 
+        ' Written under another name and renamed, so that the program never reads a part of it.
         Dim o As Integer = FreeFile()
-        FileOpen(o, "c:\nall.txt", OpenMode.Output)
+        FileOpen(o, "c:\nall.tmp", OpenMode.Output)
         For Each v As Double In New Double() {joule, sMin, current, thetaEnd, overAllowed, rise}
             PrintLine(o, Str(v))
         Next
         FileClose(o)
+        If Dir("c:\nall.txt") <> "" Then Kill("c:\nall.txt")
+        Rename("c:\nall.tmp", "c:\nall.txt")
     End Sub
 End Module
