@@ -23,9 +23,8 @@ Public Class StartTests
     <Fact>
     Public Sub ExitClosesMainAndStartWindows()
         Run(Sub()
-                StartForm.Show()
+                OpenNew("Button1")
                 Dim start = StartForm
-                start.Button1.PerformClick()
                 Dim main = Nagrev
                 main.EKRclose.PerformClick()
                 Assert.True(main.IsDisposed)
