@@ -60,7 +60,8 @@ Module Module3
 
         w1 = 1
         tsd2 = Timer
-        Do While Timer < (tsd2 + w1)
+        ' Timer starts again from 0 at midnight, and that ends the wait too.
+        Do While Timer < (tsd2 + w1) And Timer >= tsd2
             Application.DoEvents()
         Loop
         w1 = Timer
@@ -70,7 +71,7 @@ Module Module3
         Shell(My.Application.Info.DirectoryPath & "\TERMST_Resource\TERMST.exe", AppWinStyle.MinimizedFocus)
         w1 = 1
         tsd2 = Timer
-        Do While Timer < (tsd2 + w1)
+        Do While Timer < (tsd2 + w1) And Timer >= tsd2
             Application.DoEvents()
         Loop
         w1 = Timer

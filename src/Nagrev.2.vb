@@ -346,8 +346,10 @@ Partial Friend Class Nagrev
 		Dim i As Integer = 0
 		com4 = 0
 		
+		On Error Resume Next
 		FileOpen(1, My.Application.Info.DirectoryPath & "\TERMST_Resource\Alloy\AlloyB.txt", OpenMode.Input) 'загсчитывание данных из файла
 		If Not Err.Number = 0 Then Return
+		On Error GoTo 0
 		Do While Not EOF(1)
 			wstr = LineInput(1)
 			Combo4.Items.Add(wstr)
@@ -373,7 +375,13 @@ Partial Friend Class Nagrev
         ' Layout must follow the load so the visible fields match the calculation and shape
         ' selected after loading.
         Call ViborRasShemi()
-        Me.Text = UCase("ПРОГРАММА TERMST - [" & StartName & "]")
+        ' A project that could not be loaded is reported and not named in the title, so Save does
+        ' not write over it.
+        If Err.Number <> 0 Then
+            MsgBox(ErrorToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+        Else
+            Me.Text = UCase("ПРОГРАММА TERMST - [" & StartName & "]")
+        End If
         If StartName = My.Application.Info.DirectoryPath & "\TERMST_Resource\IshDan\NewPr1.termst" Then Me.Text = UCase("ПРОГРАММА TERMST - [НОВЫЙ ПРОЕКТ]")
         If StartName = My.Application.Info.DirectoryPath & "\TERMST_Resource\IshDan\NewPr2.termst" Then Me.Text = UCase("ПРОГРАММА TERMST - [НОВЫЙ ПРОЕКТ]")
         If StartName = My.Application.Info.DirectoryPath & "\TERMST_Resource\IshDan\NewPr3.termst" Then Me.Text = UCase("ПРОГРАММА TERMST - [НОВЫЙ ПРОЕКТ]")
@@ -461,7 +469,11 @@ Partial Friend Class Nagrev
 		If Not tmpdata = "" Then
 			OpenFile.OpenFileProc(tmpdata)
 			Call ViborRasShemi()
-			Me.Text = UCase("ПРОГРАММА TERMST - [" & tmpdata & "]")
+			If Err.Number <> 0 Then
+				MsgBox(ErrorToString, MsgBoxStyle.Exclamation, My.Application.Info.Title)
+			Else
+				Me.Text = UCase("ПРОГРАММА TERMST - [" & tmpdata & "]")
+			End If
 		End If
 
 		DemoMode()
@@ -472,11 +484,11 @@ Partial Friend Class Nagrev
 		Dim tmpdata As String
         Dim txtlng As Integer
 
+		On Error Resume Next
+
 		' The window title doubles as the project state. Only this exact upper-case text makes
 		' Save ask for a file name. Every other title is read as an existing path.
 		If Me.Text = "ПРОГРАММА TERMST - [НОВЫЙ ПРОЕКТ]" Then
-
-			On Error Resume Next
 
 			CMDialog1Open.FileName = "" 'очищение от имени файла
 			CMDialog1Save.FileName = ""
@@ -558,6 +570,8 @@ Partial Friend Class Nagrev
 		' clamped and reported instead.
 		Dim Cancel As Boolean = eventArgs.Cancel
 		prov = 0
+		' A comma is taken as the decimal point, as Val takes only ".".
+		Text1.Text = Replace(Text1.Text, ",", ".")
 		
 		' Hard limits are 1e-9 to 5.1e-6 Ом*м, clamped to the nearest bound. prov = 1 marks a
 		' clamp so the softer notices below are skipped.
@@ -597,7 +611,9 @@ Partial Friend Class Nagrev
 		Dim Cancel As Boolean = eventArgs.Cancel
 		prov = 0
 		
-		' Any entry without a dot gets ".0" appended, so "20" is stored as "20.0".
+		' A comma is taken as the decimal point. Any entry without a dot then gets ".0" appended,
+		' so "20" is stored as "20.0".
+		Text2.Text = Replace(Text2.Text, ",", ".")
 		If InStr(Text2.Text, ".") = 0 Then
 			Text2.Text = Text2.Text & ".0"
 		End If
@@ -635,6 +651,7 @@ Partial Friend Class Nagrev
         Dim StartName As String = My.Application.Info.DirectoryPath & "\TERMST_Resource\IshDan\NewPr1.termst"
         OpenFile.OpenFileProc(StartName)
         Call ViborRasShemi()
+        Call DemoMode()
     End Sub
 
     Private Sub РасчетДлительногоДопустимогоРабочегоТокаToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles РасчетДлительногоДопустимогоРабочегоТокаToolStripMenuItem.Click
@@ -642,6 +659,7 @@ Partial Friend Class Nagrev
         Dim StartName As String = My.Application.Info.DirectoryPath & "\TERMST_Resource\IshDan\NewPr2.termst"
         OpenFile.OpenFileProc(StartName)
         Call ViborRasShemi()
+        Call DemoMode()
     End Sub
 
 End Class

@@ -15,6 +15,10 @@ Partial Friend Class Nagrev
 		    Dim FileNum As Short
 		    Dim A() As Object
 		    ReDim A(100)
+		    ' Errors are ignored, so a failing macro does not stop the steps after it. Only the
+		    ' temporary files that the macros read must be written, or the report ends with a
+		    ' message.
+		    On Error Resume Next
 		    FileNum = FreeFile() ' Get unused file number.
 		    ' Values go one per line with no labels, so position alone gives each value its
 		    ' meaning. Reordering or inserting lines shifts every later value.
@@ -58,6 +62,7 @@ Partial Friend Class Nagrev
 		    ' The picture is copied to a fixed path and deleted both on cancel and after the
 		    ' report is saved.
 		    FileCopy(My.Application.Info.DirectoryPath & "\TERMST_Resource\Label.jpg", "c:\эдс2.jpg")
+		    If Err.Number <> 0 Then MsgBox(ErrorToString(), vbExclamation, My.Application.Info.Title) : Exit Sub
 		
 		    CMDialog1Save.FileName = ""
 		    CMDialog1Save.Filter = "Проект(*.doc)|*.doc"
@@ -72,17 +77,14 @@ Partial Friend Class Nagrev
 		        Exit Sub
 		    End If
 		
-		    ' From here on errors are ignored, so a failing macro does not stop the steps after
-		    ' it.
-		    On Error Resume Next
-		
 		    ' This attaches to a running Word. If none is running it raises an error, and a new
 		    ' instance is created instead.
 		    objAcad = GetObject(, "Word.Application")
 		
 		    If Err.Number <> 0 Then
-		        objAcad = CreateObject("Word.Application")
 		        Err.Clear()
+		        objAcad = CreateObject("Word.Application")
+		        If Err.Number <> 0 Then MsgBox(ErrorToString(), vbExclamation, My.Application.Info.Title) : Exit Sub
 		    End If
 		
 		    objAcad.Visible = True
@@ -293,8 +295,12 @@ Partial Friend Class Nagrev
 			' The extra parentheses pass a copy, so the procedure cannot change myfile.
 			OpenFile.OpenFileProc((myfile))
 			Call ViborRasShemi()
-			' SaveToolStripButton_Click reads the path back out of this title format.
-			Me.Text = VB.UCase("ПРОГРАММА TERMST - [" & myfile & "]")
+			If Err.Number <> 0 Then
+				MsgBox(ErrorToString(), vbExclamation, My.Application.Info.Title)
+			Else
+				' SaveToolStripButton_Click reads the path back out of this title format.
+				Me.Text = VB.UCase("ПРОГРАММА TERMST - [" & myfile & "]")
+			End If
 		End If
 
  	End Sub
@@ -302,11 +308,11 @@ Partial Friend Class Nagrev
 	Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripButton.Click
 		Dim Len As Integer
 		Dim myfile As String
+		On Error Resume Next
 		' Only this exact title asks for a file name; any other title is read as holding the
 		' current project path.
 		If Me.Text = "ПРОГРАММА TERMST - [НОВЫЙ ПРОЕКТ]" Then
 			
-			On Error Resume Next
 			CMDialog1Open.FileName = ""
 			CMDialog1Save.FileName = ""
 			CMDialog1Open.Filter = "Проект(*.termst)|*.termst"

@@ -4,7 +4,8 @@ Partial Class Nagrev
     Private Sub Command2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command2.Click 'ОК
         ' On Error Resume Next covers the whole handler. A missing file, a short file or a bad
         ' conversion never stops it. Each later statement runs with whatever values are already
-        ' there, so the result boxes can keep text from an earlier run.
+        ' there; a result file that cannot be read is reported and the results are hidden, so
+        ' text from an earlier run is not shown as this run's.
         On Error Resume Next
         Dim q As Integer
         Dim [mybase] As String
@@ -73,8 +74,7 @@ Partial Class Nagrev
         GB_res.Visible = True
         Command1.Visible = True
         ' The result file is expected in the root of C: after CFFN. If it is absent, CFFN runs
-        ' once more with no further retry. A second miss makes every read below fail without a
-        ' message.
+        ' once more with no further retry. A second miss makes every read below fail.
         [mybase] = Dir("c:\nall.txt")
         If [mybase] = "" Then
             Err.Clear()
@@ -82,7 +82,7 @@ Partial Class Nagrev
         End If
         disk = "c:"
         ' File number 1 is hard-coded. It must not already be open anywhere else when this runs,
-        ' or the open fails silently and none of the reads below replace the old results.
+        ' or the open fails and none of the reads below replace the old results.
         FileOpen(1, CStr(disk + "\nall.txt"), OpenMode.Input)
         wstr = LineInput(1)
         Text3.Text = Val(wstr) / 1000000.0#
@@ -100,6 +100,7 @@ Partial Class Nagrev
         ' The file is deleted after reading, so a stale result can never be read twice. Every run
         ' needs CFFN to write a fresh one.
         Kill("c:\nall.txt")
+        If Err.Number <> 0 Then MsgBox(ErrorToString(), MsgBoxStyle.Exclamation, My.Application.Info.Title) : Call Command1_Click(sender, e) : Exit Sub
 
         ' Each calculation mode, 1 to 4, shows its own set of result fields. Every branch sets
         ' every field, so switching modes leaves no field from the previous mode visible.
@@ -220,13 +221,14 @@ Partial Class Nagrev
 
     ''' <summary>
     ''' Every Validating handler below appends ".0" when the text has no period. Val only takes "."
-    ''' as the decimal point, so "5" becomes "5.0". Text with a comma, such as "2,5", becomes
-    ''' "2,5.0", which Val reads as 2. An empty box becomes ".0", Val gives 0, and the
-    ''' positive-value check then puts in the default.
+    ''' as the decimal point, so "5" becomes "5.0". A comma is first turned into a period, so "2,5"
+    ''' becomes "2.5". An empty box becomes ".0", Val gives 0, and the positive-value check then
+    ''' puts in the default.
     ''' </summary>
     Private Sub Textbox19_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TextBox19.Validating
         Dim Cancel As Boolean = eventArgs.Cancel
         prov = 0
+        TextBox19.Text = Replace(TextBox19.Text, ",", ".")
         If InStr(TextBox19.Text, ".") = 0 Then TextBox19.Text = TextBox19.Text + ".0"
         If Val(TextBox19.Text) <= 0 Then MsgBox("ВНИМАНИЕ ОШИБКА!!! Продолжительность КЗ меньше или равна 0") : TextBox19.Text = "3.0"
         ' Cancel is written back unchanged, so focus is never held. A value of zero or below is
@@ -238,6 +240,7 @@ Partial Class Nagrev
     Private Sub Textbox18_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TextBox18.Validating
         Dim Cancel As Boolean = eventArgs.Cancel
         prov = 0
+        TextBox18.Text = Replace(TextBox18.Text, ",", ".")
         If InStr(TextBox18.Text, ".") = 0 Then TextBox18.Text = TextBox18.Text + ".0"
         If Val(TextBox18.Text) <= 0 Then MsgBox("ВНИМАНИЕ ОШИБКА!!! Ток КЗ меньше или равен 0") : TextBox18.Text = "10.0"
         eventArgs.Cancel = Cancel
@@ -247,6 +250,7 @@ Partial Class Nagrev
     Private Sub Textbox17_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TextBox17.Validating
         Dim Cancel As Boolean = eventArgs.Cancel
         prov = 0
+        TextBox17.Text = Replace(TextBox17.Text, ",", ".")
         If InStr(TextBox17.Text, ".") = 0 Then TextBox17.Text = TextBox17.Text + ".0"
         If Val(TextBox17.Text) <= 0 Then MsgBox("ВНИМАНИЕ ОШИБКА!!! Постоянная времени затухания апериод. сост.тока КЗ меньше или равна 0") : TextBox17.Text = "0.05"
         eventArgs.Cancel = Cancel
@@ -256,6 +260,7 @@ Partial Class Nagrev
     Private Sub Textbox13_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TextBox13.Validating
         Dim Cancel As Boolean = eventArgs.Cancel
         prov = 0
+        TextBox13.Text = Replace(TextBox13.Text, ",", ".")
         If InStr(TextBox13.Text, ".") = 0 Then TextBox13.Text = TextBox13.Text + ".0"
         eventArgs.Cancel = Cancel
     End Sub
@@ -264,6 +269,7 @@ Partial Class Nagrev
     Private Sub Textbox2_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TextBox2.Validating
         Dim Cancel As Boolean = eventArgs.Cancel
         prov = 0
+        TextBox2.Text = Replace(TextBox2.Text, ",", ".")
         If InStr(TextBox2.Text, ".") = 0 Then TextBox2.Text = TextBox2.Text + ".0"
         eventArgs.Cancel = Cancel
     End Sub
@@ -272,6 +278,7 @@ Partial Class Nagrev
     Private Sub Textbox6_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TextBox6.Validating
         Dim Cancel As Boolean = eventArgs.Cancel
         prov = 0
+        TextBox6.Text = Replace(TextBox6.Text, ",", ".")
         If InStr(TextBox6.Text, ".") = 0 Then TextBox6.Text = TextBox6.Text + ".0"
         eventArgs.Cancel = Cancel
     End Sub
@@ -279,6 +286,7 @@ Partial Class Nagrev
     Private Sub Textbox1_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TextBox1.Validating
         Dim Cancel As Boolean = eventArgs.Cancel
         prov = 0
+        TextBox1.Text = Replace(TextBox1.Text, ",", ".")
         If InStr(TextBox1.Text, ".") = 0 Then TextBox1.Text = TextBox1.Text + ".0"
         eventArgs.Cancel = Cancel
     End Sub
@@ -287,6 +295,7 @@ Partial Class Nagrev
     Private Sub Textbox3_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TextBox3.Validating
         Dim Cancel As Boolean = eventArgs.Cancel
         prov = 0
+        TextBox3.Text = Replace(TextBox3.Text, ",", ".")
         If InStr(TextBox3.Text, ".") = 0 Then TextBox3.Text = TextBox3.Text + ".0"
         eventArgs.Cancel = Cancel
     End Sub
@@ -295,6 +304,7 @@ Partial Class Nagrev
     Private Sub Textbox5_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TextBox5.Validating
         Dim Cancel As Boolean = eventArgs.Cancel
         prov = 0
+        TextBox5.Text = Replace(TextBox5.Text, ",", ".")
         If InStr(TextBox5.Text, ".") = 0 Then TextBox5.Text = TextBox5.Text + ".0"
         eventArgs.Cancel = Cancel
     End Sub
@@ -303,6 +313,7 @@ Partial Class Nagrev
     Private Sub Textbox4_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TextBox4.Validating
         Dim Cancel As Boolean = eventArgs.Cancel
         prov = 0
+        TextBox4.Text = Replace(TextBox4.Text, ",", ".")
         If InStr(TextBox4.Text, ".") = 0 Then TextBox4.Text = TextBox4.Text + ".0"
         eventArgs.Cancel = Cancel
     End Sub
@@ -310,6 +321,7 @@ Partial Class Nagrev
     Private Sub Textbox12_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TextBox12.Validating
         Dim Cancel As Boolean = eventArgs.Cancel
         prov = 0
+        TextBox12.Text = Replace(TextBox12.Text, ",", ".")
         If InStr(TextBox12.Text, ".") = 0 Then TextBox12.Text = TextBox12.Text + ".0"
         If Val(TextBox12.Text) <= 0 Then MsgBox("ВНИМАНИЕ ОШИБКА!!! Ширина шины меньше или равна 0") : TextBox12.Text = "100.0"
         eventArgs.Cancel = Cancel
@@ -319,6 +331,7 @@ Partial Class Nagrev
     Private Sub Textbox11_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TextBox11.Validating
         Dim Cancel As Boolean = eventArgs.Cancel
         prov = 0
+        TextBox11.Text = Replace(TextBox11.Text, ",", ".")
         If InStr(TextBox11.Text, ".") = 0 Then TextBox11.Text = TextBox11.Text + ".0"
         If Val(TextBox11.Text) <= 0 Then MsgBox("ВНИМАНИЕ ОШИБКА!!! Толщина шины меньше или равна 0") : TextBox11.Text = "10.0"
         eventArgs.Cancel = Cancel
@@ -328,6 +341,7 @@ Partial Class Nagrev
     Private Sub Textbox10_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TextBox10.Validating
         Dim Cancel As Boolean = eventArgs.Cancel
         prov = 0
+        TextBox10.Text = Replace(TextBox10.Text, ",", ".")
         If InStr(TextBox10.Text, ".") = 0 Then TextBox10.Text = TextBox10.Text + ".0"
         If Val(TextBox10.Text) <= 0 Then MsgBox("ВНИМАНИЕ ОШИБКА!!! Внешний диаметр шины меньше или равен 0") : TextBox10.Text = "100.0"
         eventArgs.Cancel = Cancel
@@ -337,6 +351,7 @@ Partial Class Nagrev
     Private Sub Textbox9_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TextBox9.Validating
         Dim Cancel As Boolean = eventArgs.Cancel
         prov = 0
+        TextBox9.Text = Replace(TextBox9.Text, ",", ".")
         If InStr(TextBox9.Text, ".") = 0 Then TextBox9.Text = TextBox9.Text + ".0"
         If Val(TextBox9.Text) <= 0 Then MsgBox("ВНИМАНИЕ ОШИБКА!!! Высота стенки шины меньше или равна 0") : TextBox9.Text = "100.0"
         eventArgs.Cancel = Cancel
@@ -346,6 +361,7 @@ Partial Class Nagrev
     Private Sub Textbox8_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TextBox8.Validating
         Dim Cancel As Boolean = eventArgs.Cancel
         prov = 0
+        TextBox8.Text = Replace(TextBox8.Text, ",", ".")
         If InStr(TextBox8.Text, ".") = 0 Then TextBox8.Text = TextBox8.Text + ".0"
         If Val(TextBox8.Text) <= 0 Then MsgBox("ВНИМАНИЕ ОШИБКА!!! Толщина стенки шины меньше или равна 0") : TextBox8.Text = "5.0"
         eventArgs.Cancel = Cancel
@@ -354,6 +370,7 @@ Partial Class Nagrev
     Private Sub Textbox7_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TextBox7.Validating
         Dim Cancel As Boolean = eventArgs.Cancel
         prov = 0
+        TextBox7.Text = Replace(TextBox7.Text, ",", ".")
         If InStr(TextBox7.Text, ".") = 0 Then TextBox7.Text = TextBox7.Text + ".0"
         If Val(TextBox7.Text) <= 0 Then MsgBox("ВНИМАНИЕ ОШИБКА!!! Площадь поперечного сечения шины меньше или равна 0") : TextBox7.Text = "1000.0"
         eventArgs.Cancel = Cancel
@@ -396,6 +413,7 @@ Partial Class Nagrev
         Dim Imya = My.Application.Info.DirectoryPath + "\TERMST_Resource\IshDan\NewPr3.termst"
         Call OpenFileProc(Imya)
         Call ViborRasShemi()
+        Call DemoMode()
     End Sub
 
     ''' <summary>
@@ -406,6 +424,7 @@ Partial Class Nagrev
         Dim Imya = My.Application.Info.DirectoryPath + "\TERMST_Resource\IshDan\NewPr4.termst"
         Call OpenFileProc(Imya)
         Call ViborRasShemi()
+        Call DemoMode()
     End Sub
 
     Private Sub TextBox19_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox19.TextChanged
@@ -469,10 +488,12 @@ Module OpenFile
     ''' <summary>
     ''' The file must contain 27 lines. The first five are 1-based combo indices and the next 22 are
     ''' field texts, in the same order Command2 copies the fields into the vl globals. A shorter
-    ''' file makes LineInput fail past its end.
+    ''' file makes LineInput fail past its end. Errors are passed over, so file number 4 is always
+    ''' closed again, and Err tells the caller that the load failed.
     ''' </summary>
     Public Sub OpenFileProc(ByVal FileName)
         Dim datach As String
+        On Error Resume Next
         FileOpen(4, FileName, OpenMode.Input)
         If Err.Number <> 0 Then
             GoTo Prov
@@ -480,7 +501,7 @@ Module OpenFile
         datach = LineInput(4)
         is1 = Val(datach)
         ' A stored 0 gives index -1, which clears the selection. A number past the last item makes
-        ' the assignment throw.
+        ' the assignment fail, and the selection stays.
         Nagrev.ToolStripComboBox1.SelectedIndex = Val(datach) - 1
         datach = LineInput(4)
         il1 = Val(datach)

@@ -73,6 +73,9 @@ Partial Friend Class Nagrev
         ' Index 0 unlocks the seven fields and leaves before any file is opened, so the values
         ' already shown stay as a starting point.
         If Me.Combo4.SelectedIndex = 0 Then Text1.Enabled = True : Text2.Enabled = True : TextBox2.Enabled = True : TextBox4.Enabled = True : TextBox1.Enabled = True : TextBox3.Enabled = True : TextBox5.Enabled = True : Exit Sub
+        ' A file that cannot be opened leaves the fields as they are; errors are passed over from
+        ' here on, so file number 1 is always closed again.
+        On Error Resume Next
         FileOpen(1, NameFileForInput, OpenMode.Input)
         If Err.Number <> 0 Then Exit Sub
         ' The file must hold at least seven lines in this fixed order: Text1, Text2, TextBox2,

@@ -84,6 +84,19 @@ Public Class CalculationTests
     End Sub
 
     <Fact>
+    Public Sub MissingResultIsReportedAndEarlierResultsHidden()
+        Calculate("Button1")
+        WithoutFile("TERMST_Resource/TERMST.exe",
+                    Sub() Run(Sub()
+                                  Nagrev.TextBox11.Text = "5.0"
+                                  Nagrev.Command2.PerformClick()
+                                  Assert.False(Nagrev.GB_res.Visible)
+                                  Assert.False(Nagrev.ToolStripDropDownButton1.Visible)
+                                  Assert.Single(Messages)
+                              End Sub))
+    End Sub
+
+    <Fact>
     Public Sub CancelHidesResults()
         Calculate("Button1")
         Run(Sub()

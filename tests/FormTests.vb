@@ -64,6 +64,17 @@ Public Class FormTests
     End Sub
 
     <Fact>
+    Public Sub AlloyWithoutItsFileLeavesThePropertiesAsTheyAre()
+        WithoutFile("TERMST_Resource/Alloy/Alloy3.txt",
+                    Sub() Run(Sub()
+                                  OpenNew("Button1")
+                                  Nagrev.Combo4.SelectedIndex = 3
+                                  Assert.Equal("0.0000000571", Nagrev.Text1.Text)
+                                  Assert.True(Nagrev.Text1.Enabled)
+                              End Sub))
+    End Sub
+
+    <Fact>
     Public Sub ResistivityOutOfRangeIsClampedAndReported()
         Run(Sub()
                 OpenNew("Button1")
@@ -91,6 +102,10 @@ Public Class FormTests
                 Enter(Nagrev.TextBox13, "250")
                 Assert.Equal("250.0", Nagrev.TextBox13.Text)
                 Assert.Empty(Messages)
+
+                ' A comma is read as the decimal point, as in "2,5".
+                Enter(Nagrev.TextBox19, "2,5")
+                Assert.Equal("2.5", Nagrev.TextBox19.Text)
             End Sub)
     End Sub
 End Class

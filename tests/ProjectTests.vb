@@ -68,6 +68,40 @@ Public Class ProjectTests
     End Sub
 
     <Fact>
+    Public Sub ShortProjectFileDoesNotStopLaterOpens()
+        Dim template = IO.File.ReadAllLines(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(WindowsApplication1.StartForm).Assembly.Location), "TERMST_Resource", "IshDan", "NewPr2.termst"))
+        template(20) = "7.0"
+        Dim good = IO.Path.Combine(folder, "good.termst"), broken = IO.Path.Combine(folder, "short.termst")
+        IO.File.WriteAllLines(good, template)
+        IO.File.WriteAllLines(broken, template.Take(10))
+        FileAnswers.Enqueue(broken)
+        FileAnswers.Enqueue(good)
+        Run(Sub()
+                OpenNew("Button1")
+                Nagrev.OpenToolStripButton.PerformClick()
+                Nagrev.OpenToolStripButton.PerformClick()
+                Assert.Equal(1, Nagrev.ToolStripComboBox1.SelectedIndex)
+                Assert.Equal("7.0", Nagrev.TextBox19.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveThatCannotWriteIsReported()
+        Dim gone = IO.Path.Combine(folder, "gone")
+        IO.Directory.CreateDirectory(gone)
+        FileAnswers.Enqueue(IO.Path.Combine(gone, "p.termst"))
+        Run(Sub()
+                OpenNew("Button1")
+                Nagrev.EKRFileSaveAs.PerformClick()
+                IO.Directory.Delete(gone, True)
+                Nagrev.SaveToolStripButton.PerformClick()
+                Nagrev.EKRFileSave.PerformClick()
+                Assert.Equal(UCase("ПРОГРАММА TERMST - [" & gone & "/p.termst]"), Nagrev.Text)
+            End Sub)
+        Assert.Equal(2, Messages.Count)
+    End Sub
+
+    <Fact>
     Public Sub CancelledOpenLoadsNothing()
         FileAnswers.Enqueue("")
         Run(Sub()
@@ -114,7 +148,21 @@ Public Class ProjectTests
                     Assert.Equal("ПРОГРАММА TERMST - [НОВЫЙ ПРОЕКТ]", Nagrev.Text)
                     Assert.Equal(kind, Nagrev.ToolStripComboBox1.SelectedIndex)
                     Assert.Equal("1.0", Nagrev.TextBox19.Text)
+                    ' The demo settings apply: the allowed-current kind takes the demo alloy.
+                    Assert.Equal(If(kind = 2, 13, 0), Nagrev.Combo4.SelectedIndex)
                 Next
             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MenuNewProjectWithoutItsTemplateKeepsTheInputs()
+        WithoutFile("TERMST_Resource/IshDan/NewPr3.termst",
+                    Sub() Run(Sub()
+                                  OpenNew("Button1")
+                                  Nagrev.TextBox19.Text = "9.0"
+                                  Nagrev.РасчетДопустимогоТокаТермическойСтойкостиToolStripMenuItem.PerformClick()
+                                  Assert.Equal("ПРОГРАММА TERMST - [НОВЫЙ ПРОЕКТ]", Nagrev.Text)
+                                  Assert.Equal("9.0", Nagrev.TextBox19.Text)
+                              End Sub))
     End Sub
 End Class

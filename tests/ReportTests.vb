@@ -70,6 +70,19 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub WordReportThatCannotWriteItsDataIsReported()
+        Dim data = IO.Path.Combine(WorkFolder, "c:", "PromWordTemp.txt")
+        CalculationTests.Calculate("Button1")
+        IO.Directory.CreateDirectory(data)
+        Try
+            Run(Sub() Nagrev.ВMicrosoftWordToolStripMenuItem.PerformClick())
+        Finally
+            IO.Directory.Delete(data)
+        End Try
+        Assert.Single(Messages)
+    End Sub
+
+    <Fact>
     Public Sub HelpShowsHelpTextInNotepad()
         Run(Sub()
                 OpenNew("Button1")

@@ -89,6 +89,17 @@ Friend Module Ui
         Next
     End Sub
 
+    ''' <summary>Runs action while a file of the program's folder (a path below it) is moved away.</summary>
+    Public Sub WithoutFile(ByVal relativePath As String, ByVal action As Action)
+        Dim file = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(WindowsApplication1.StartForm).Assembly.Location), relativePath)
+        IO.File.Move(file, file & ".away")
+        Try
+            action()
+        Finally
+            IO.File.Move(file & ".away", file)
+        End Try
+    End Sub
+
     ''' <summary>Shows the start window and presses one of its new-calculation buttons.</summary>
     Public Sub OpenNew(ByVal startButton As String)
         StartForm.Show()
