@@ -69,7 +69,7 @@ Public Class ProjectTests
 
     <Fact>
     Public Sub ShortProjectFileDoesNotStopLaterOpens()
-        Dim template = IO.File.ReadAllLines(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(WindowsApplication1.StartForm).Assembly.Location), "TERMST_Resource", "IshDan", "NewPr2.termst"))
+        Dim template = IO.File.ReadAllLines(ProgramFile("TERMST_Resource/IshDan/NewPr2.termst"))
         template(20) = "7.0"
         Dim good = IO.Path.Combine(folder, "good.termst"), broken = IO.Path.Combine(folder, "short.termst")
         IO.File.WriteAllLines(good, template)
@@ -115,7 +115,7 @@ Public Class ProjectTests
 
     <Fact>
     Public Sub SaveAsTemplateChangesTheNewProjectOfThatKind()
-        Dim template = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(WindowsApplication1.StartForm).Assembly.Location), "TERMST_Resource", "IshDan", "NewPr4.termst")
+        Dim template = ProgramFile("TERMST_Resource/IshDan/NewPr4.termst")
         Dim original = IO.File.ReadAllText(template)
         Try
             Run(Sub()

@@ -89,9 +89,14 @@ Friend Module Ui
         Next
     End Sub
 
+    ''' <summary>A file of the program's folder, by its path below that folder.</summary>
+    Public Function ProgramFile(ByVal relativePath As String) As String
+        Return IO.Path.Combine(IO.Path.GetDirectoryName(GetType(WindowsApplication1.StartForm).Assembly.Location), relativePath)
+    End Function
+
     ''' <summary>Runs action while a file of the program's folder (a path below it) is moved away.</summary>
     Public Sub WithoutFile(ByVal relativePath As String, ByVal action As Action)
-        Dim file = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(WindowsApplication1.StartForm).Assembly.Location), relativePath)
+        Dim file = ProgramFile(relativePath)
         IO.File.Move(file, file & ".away")
         Try
             action()
