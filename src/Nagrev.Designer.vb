@@ -25,8 +25,8 @@ Partial Class Nagrev
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
         Me.ФайлToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.НовыйПроектToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.РасчетТемпературыШинВРабочемРежимеToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.РасчетДлительногоДопустимогоРабочегоТокаToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.РасчетТемпературыШиныПриКЗToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.РасчетТермическиСтойкогоСеченияШиныToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.РасчетДопустимогоТокаТермическойСтойкостиToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.РасчетИнтегралаДжоуляToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.EKRFileOpen = New System.Windows.Forms.ToolStripMenuItem
@@ -141,19 +141,19 @@ Partial Class Nagrev
         '
         'НовыйПроектToolStripMenuItem
         '
-        Me.НовыйПроектToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.РасчетТемпературыШинВРабочемРежимеToolStripMenuItem, Me.РасчетДлительногоДопустимогоРабочегоТокаToolStripMenuItem, Me.РасчетДопустимогоТокаТермическойСтойкостиToolStripMenuItem, Me.РасчетИнтегралаДжоуляToolStripMenuItem})
+        Me.НовыйПроектToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.РасчетТемпературыШиныПриКЗToolStripMenuItem, Me.РасчетТермическиСтойкогоСеченияШиныToolStripMenuItem, Me.РасчетДопустимогоТокаТермическойСтойкостиToolStripMenuItem, Me.РасчетИнтегралаДжоуляToolStripMenuItem})
         Me.НовыйПроектToolStripMenuItem.Name = "НовыйПроектToolStripMenuItem"
         Me.НовыйПроектToolStripMenuItem.Text = "Новый проект"
         '
-        'РасчетТемпературыШинВРабочемРежимеToolStripMenuItem
+        'РасчетТемпературыШиныПриКЗToolStripMenuItem
         '
-        Me.РасчетТемпературыШинВРабочемРежимеToolStripMenuItem.Name = "РасчетТемпературыШинВРабочемРежимеToolStripMenuItem"
-        Me.РасчетТемпературыШинВРабочемРежимеToolStripMenuItem.Text = "Расчет температуры шины при КЗ"
+        Me.РасчетТемпературыШиныПриКЗToolStripMenuItem.Name = "РасчетТемпературыШиныПриКЗToolStripMenuItem"
+        Me.РасчетТемпературыШиныПриКЗToolStripMenuItem.Text = "Расчет температуры шины при КЗ"
         '
-        'РасчетДлительногоДопустимогоРабочегоТокаToolStripMenuItem
+        'РасчетТермическиСтойкогоСеченияШиныToolStripMenuItem
         '
-        Me.РасчетДлительногоДопустимогоРабочегоТокаToolStripMenuItem.Name = "РасчетДлительногоДопустимогоРабочегоТокаToolStripMenuItem"
-        Me.РасчетДлительногоДопустимогоРабочегоТокаToolStripMenuItem.Text = "Расчет термически стойкого сечения шины"
+        Me.РасчетТермическиСтойкогоСеченияШиныToolStripMenuItem.Name = "РасчетТермическиСтойкогоСеченияШиныToolStripMenuItem"
+        Me.РасчетТермическиСтойкогоСеченияШиныToolStripMenuItem.Text = "Расчет термически стойкого сечения шины"
         '
         'РасчетДопустимогоТокаТермическойСтойкостиToolStripMenuItem
         '
@@ -932,8 +932,8 @@ Partial Class Nagrev
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents ФайлToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents НовыйПроектToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents РасчетТемпературыШинВРабочемРежимеToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents РасчетДлительногоДопустимогоРабочегоТокаToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents РасчетТемпературыШиныПриКЗToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents РасчетТермическиСтойкогоСеченияШиныToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EKRFileOpen As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EKRFileSave As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EKRFileSaveAs As System.Windows.Forms.ToolStripMenuItem

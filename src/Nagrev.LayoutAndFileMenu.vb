@@ -644,7 +644,7 @@ Partial Friend Class Nagrev
 
 	End Sub
 
-    Private Sub РасчетТемпературыШинВРабочемРежимеToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles РасчетТемпературыШинВРабочемРежимеToolStripMenuItem.Click
+    Private Sub РасчетТемпературыШиныПриКЗToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles РасчетТемпературыШиныПриКЗToolStripMenuItem.Click
         ' UCase turns this into exactly "ПРОГРАММА TERMST - [НОВЫЙ ПРОЕКТ]", the text Save
         ' compares against, so Save will ask for a name.
         Me.Text = UCase("Программа TERMST - [Новый проект]")
@@ -654,7 +654,7 @@ Partial Friend Class Nagrev
         Call DemoMode()
     End Sub
 
-    Private Sub РасчетДлительногоДопустимогоРабочегоТокаToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles РасчетДлительногоДопустимогоРабочегоТокаToolStripMenuItem.Click
+    Private Sub РасчетТермическиСтойкогоСеченияШиныToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles РасчетТермическиСтойкогоСеченияШиныToolStripMenuItem.Click
         Me.Text = UCase("Программа TERMST - [Новый проект]")
         Dim StartName As String = My.Application.Info.DirectoryPath & "\TERMST_Resource\IshDan\NewPr2.termst"
         OpenFile.OpenFileProc(StartName)

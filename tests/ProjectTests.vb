@@ -135,7 +135,7 @@ Public Class ProjectTests
 
     <Fact>
     Public Sub MenuOpensNewProjectOfEachKind()
-        Dim items = {"РасчетТемпературыШинВРабочемРежимеToolStripMenuItem", "РасчетДлительногоДопустимогоРабочегоТокаToolStripMenuItem",
+        Dim items = {"РасчетТемпературыШиныПриКЗToolStripMenuItem", "РасчетТермическиСтойкогоСеченияШиныToolStripMenuItem",
                      "РасчетДопустимогоТокаТермическойСтойкостиToolStripMenuItem", "РасчетИнтегралаДжоуляToolStripMenuItem"}
         Dim project = IO.Path.Combine(folder, "other.termst")
         FileAnswers.Enqueue(project)
