@@ -18,7 +18,7 @@ Module Module1
     Public VR As Short, NewOld As Short, VidShemi As Short, com4 As Short
     Public PromFileForInput, NameIshDan As String
 
-    Public objAcad, objDoc As Object
+    Public objWord, objDoc As Object
 
     Declare Function NOVEXSTL32 Lib "NVSKEY32.DLL" _
                          (ByVal Code As String, _

@@ -79,15 +79,15 @@ Partial Friend Class Nagrev
 		
 		    ' This attaches to a running Word. If none is running it raises an error, and a new
 		    ' instance is created instead.
-		    objAcad = GetObject(, "Word.Application")
+		    objWord = GetObject(, "Word.Application")
 		
 		    If Err.Number <> 0 Then
 		        Err.Clear()
-		        objAcad = CreateObject("Word.Application")
+		        objWord = CreateObject("Word.Application")
 		        If Err.Number <> 0 Then MsgBox(ErrorToString(), vbExclamation, My.Application.Info.Title) : Exit Sub
 		    End If
 		
-		    objAcad.Visible = True
+		    objWord.Visible = True
 		
 		    fff = NewFile
 		
@@ -95,88 +95,88 @@ Partial Friend Class Nagrev
 		    ' An existing file has its whole content cut, so the report replaces it. A new file is
 		    ' made from TERMST.dot and saved under the chosen name before the macros fill it.
 		    If VB.UCase(Dir$(fff)) <> "" Then
-		        objAcad.Documents.Open(Filename:=fff)
-		        objAcad.Selection.WholeStory()
-		        objAcad.Selection.Cut()
+		        objWord.Documents.Open(Filename:=fff)
+		        objWord.Selection.WholeStory()
+		        objWord.Selection.Cut()
 		    Else
 		
-		        objAcad.Documents.Add(Template:=My.Application.Info.DirectoryPath & "\TERMST_Resource\TERMST.dot")
-		        objAcad.ActiveDocument.SaveAs(Filename:=fff)
+		        objWord.Documents.Add(Template:=My.Application.Info.DirectoryPath & "\TERMST_Resource\TERMST.dot")
+		        objWord.ActiveDocument.SaveAs(Filename:=fff)
 		
 		    End If
 		
 		    AppActivate("Microsoft Word")
-            objAcad.Selection.Font.Size = 12
-		    objAcad.run(macroname:="макрос1")
-		    objAcad.run(macroname:="макрос_Заголовок")
+            objWord.Selection.Font.Size = 12
+		    objWord.run(macroname:="макрос1")
+		    objWord.run(macroname:="макрос_Заголовок")
 		
 		    ' The calculation mode (indexes 0 to 3) picks the macro set; any other index gets only
 		    ' the header macros.
 		    If Me.ToolStripComboBox1.SelectedIndex = 0 Then
 		
-		        objAcad.run(macroname:="макрос_Система1")
-		        objAcad.run(macroname:="макрос_Сплав")
+		        objWord.run(macroname:="макрос_Система1")
+		        objWord.run(macroname:="макрос_Сплав")
 		        If Me.ComboBox1.SelectedIndex = 0 Then
-		            objAcad.run(macroname:="макрос_ТрубаПрям")
+		            objWord.run(macroname:="макрос_ТрубаПрям")
 		        End If
 		        If Me.ComboBox1.SelectedIndex = 1 Then
-		            objAcad.run(macroname:="макрос_ТрубаКруг")
+		            objWord.run(macroname:="макрос_ТрубаКруг")
 		        End If
 		        If Me.ComboBox1.SelectedIndex = 2 Then
-		            objAcad.run(macroname:="макрос_ТрубаКвадрат")
+		            objWord.run(macroname:="макрос_ТрубаКвадрат")
 		        End If
 		        If Me.ComboBox1.SelectedIndex = 3 Then
-		            objAcad.run(macroname:="макрос_Произвольный")
+		            objWord.run(macroname:="макрос_Произвольный")
 		        End If
-		        objAcad.run(macroname:="Макрос_РезультатыТемп")
+		        objWord.run(macroname:="Макрос_РезультатыТемп")
 		        ' Both labels are checked separately, so both macros run if both are visible.
 		        If Me.Label1.Visible = True Then
-		            objAcad.run(macroname:="Макрос_НеПревышает")
+		            objWord.run(macroname:="Макрос_НеПревышает")
 		        End If
 		        If Me.Label22.Visible = True Then
-		            objAcad.run(macroname:="Макрос_Превышает")
+		            objWord.run(macroname:="Макрос_Превышает")
 		        End If
 		
 		    End If
 		
 		    If Me.ToolStripComboBox1.SelectedIndex = 1 Then
 		
-		        objAcad.run(macroname:="макрос_Система1")
-		        objAcad.run(macroname:="макрос_Сплав")
-		        objAcad.run(macroname:="Макрос_ТерСтСеч")
-		        objAcad.run(macroname:="Макрос_РезультатыСечение")
+		        objWord.run(macroname:="макрос_Система1")
+		        objWord.run(macroname:="макрос_Сплав")
+		        objWord.run(macroname:="Макрос_ТерСтСеч")
+		        objWord.run(macroname:="Макрос_РезультатыСечение")
 		
 		    End If
 		
 		    If Me.ToolStripComboBox1.SelectedIndex = 2 Then
 		
-		        objAcad.run(macroname:="макрос_Система2")
-		        objAcad.run(macroname:="макрос_Сплав")
+		        objWord.run(macroname:="макрос_Система2")
+		        objWord.run(macroname:="макрос_Сплав")
 		        If Me.ComboBox1.SelectedIndex = 0 Then
-		            objAcad.run(macroname:="макрос_ТрубаПрям")
+		            objWord.run(macroname:="макрос_ТрубаПрям")
 		        End If
 		        If Me.ComboBox1.SelectedIndex = 1 Then
-		            objAcad.run(macroname:="макрос_ТрубаКруг")
+		            objWord.run(macroname:="макрос_ТрубаКруг")
 		        End If
 		        If Me.ComboBox1.SelectedIndex = 2 Then
-		            objAcad.run(macroname:="макрос_ТрубаКвадрат")
+		            objWord.run(macroname:="макрос_ТрубаКвадрат")
 		        End If
 		        If Me.ComboBox1.SelectedIndex = 3 Then
-		            objAcad.run(macroname:="макрос_Произвольный")
+		            objWord.run(macroname:="макрос_Произвольный")
 		        End If
-		        objAcad.run(macroname:="Макрос_РезультатыТок")
+		        objWord.run(macroname:="Макрос_РезультатыТок")
 		
 		    End If
 		
 		    If Me.ToolStripComboBox1.SelectedIndex = 3 Then
 		
-		        objAcad.run(macroname:="макрос_Система1")
-		        objAcad.run(macroname:="Макрос_РезультатыДжоуль")
+		        objWord.run(macroname:="макрос_Система1")
+		        objWord.run(macroname:="Макрос_РезультатыДжоуль")
 		    End If
 		
 		
 		    ' Temporary files are removed only after the document is saved.
-		    objAcad.ActiveDocument.Save()
+		    objWord.ActiveDocument.Save()
 		    Kill("c:\PromWordTemp.txt")
 		
 		    Kill("c:\эдс2.jpg")
