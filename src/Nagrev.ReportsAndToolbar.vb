@@ -10,11 +10,7 @@ Partial Friend Class Nagrev
 	
 	Private Sub ВMicrosoftWordToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ВMicrosoftWordToolStripMenuItem.Click
 		
-		    Dim fff As Object 'имя файла
-		
 		    Dim FileNum As Short
-		    Dim A() As Object
-		    ReDim A(100)
 		    ' Errors are ignored, so a failing macro does not stop the steps after it. Only the
 		    ' temporary files that the macros read must be written, or the report ends with a
 		    ' message.
@@ -89,19 +85,16 @@ Partial Friend Class Nagrev
 		
 		    objWord.Visible = True
 		
-		    fff = NewFile
-		
-		
 		    ' An existing file has its whole content cut, so the report replaces it. A new file is
 		    ' made from TERMST.dot and saved under the chosen name before the macros fill it.
-		    If VB.UCase(Dir$(fff)) <> "" Then
-		        objWord.Documents.Open(Filename:=fff)
+		    If Dir(NewFile) <> "" Then
+		        objWord.Documents.Open(Filename:=NewFile)
 		        objWord.Selection.WholeStory()
 		        objWord.Selection.Cut()
 		    Else
 		
 		        objWord.Documents.Add(Template:=My.Application.Info.DirectoryPath & "\TERMST_Resource\TERMST.dot")
-		        objWord.ActiveDocument.SaveAs(Filename:=fff)
+		        objWord.ActiveDocument.SaveAs(Filename:=NewFile)
 		
 		    End If
 		
@@ -188,7 +181,7 @@ Partial Friend Class Nagrev
 #End Region
 	
 	
-#Region "NewFile"
+#Region "NotePad"
 	Private Sub ВNotePadToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ВNotePadToolStripMenuItem.Click
 		
 		CMDialog1Save.FileName = ""
@@ -200,16 +193,15 @@ Partial Friend Class Nagrev
 		
 		If NewFile = "" Then Exit Sub
 		savetxt.savetxtProc(NewFile)
-		Dim shellResult As Object
 		' Quotes keep a path with spaces as one argument.
-		shellResult = Shell("notepad """ & NewFile & """", vbNormalFocus)
+		Shell("notepad """ & NewFile & """", vbNormalFocus)
 		
 		
 	End Sub
 #End Region
 	
 	
-#Region "NotePad"
+#Region "ReportAndProject"
 	Private Sub СохранитьОтчетИПроектПодОднимИменемToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles СохранитьОтчетИПроектПодОднимИменемToolStripMenuItem.Click
 		
 		On Error Resume Next
@@ -219,21 +211,18 @@ Partial Friend Class Nagrev
         CMDialog1Save.FilterIndex = 1
 		CMDialog1Save.ShowDialog()
 		Dim NewFile As String
-		Dim newfile1 As String
-        Dim LongNewFile As Short
+		Dim ProjectFile As String
 		NewFile = CMDialog1Save.FileName
 		
 		If NewFile = "" Then Exit Sub
 		
-		LongNewFile = Len(NewFile)
 		' Dropping the last three characters keeps the dot, so "a.txt" (5) becomes "a." plus
 		' "termst", giving "a.termst". This assumes a three-letter extension.
-		LongNewFile = LongNewFile - 3
-		newfile1 = Mid(NewFile, 1, LongNewFile) & "termst"
+		ProjectFile = Mid(NewFile, 1, Len(NewFile) - 3) & "termst"
 		If NewFile <> "" Then
 			
 			savetxt.savetxtProc(NewFile)
-            SaveFile.SaveFileProc(newfile1)
+            SaveFile.SaveFileProc(ProjectFile)
             ' Errors from either save land here because of On Error Resume Next, so one message
             ' covers both.
             If Err.Number <> 0 Then
@@ -241,18 +230,17 @@ Partial Friend Class Nagrev
             Else
                 ' The title now holds the .termst path, so a later Save writes there without
                 ' asking.
-                Me.Text = VB.UCase("ПРОГРАММА TERMST - [" & newfile1 & "]")
+                Me.Text = VB.UCase("ПРОГРАММА TERMST - [" & ProjectFile & "]")
             End If
 			
 		End If
-		Dim shellResult As Object
-		shellResult = Shell("notepad """ & NewFile & """", vbNormalFocus)
+		Shell("notepad """ & NewFile & """", vbNormalFocus)
 		
 	End Sub
 #End Region
 	
 	
-#Region "ToolStripbutons"
+#Region "ToolStripButtons"
 	Private Sub ToolStripComboBox1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ToolStripComboBox1.SelectedIndexChanged
 		Call ViborRasShemi()
 		Call DemoMode()
@@ -292,8 +280,7 @@ Partial Friend Class Nagrev
 		
 		If myfile <> "" Then
 			
-			' The extra parentheses pass a copy, so the procedure cannot change myfile.
-			OpenFile.OpenFileProc((myfile))
+			OpenFile.OpenFileProc(myfile)
 			Call ViborRasShemi()
 			If Err.Number <> 0 Then
 				MsgBox(ErrorToString(), vbExclamation, My.Application.Info.Title)
@@ -306,7 +293,6 @@ Partial Friend Class Nagrev
  	End Sub
 	
 	Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripButton.Click
-		Dim Len As Integer
 		Dim myfile As String
 		On Error Resume Next
 		' Only this exact title asks for a file name; any other title is read as holding the
@@ -330,20 +316,18 @@ Partial Friend Class Nagrev
 			
 		Else
 			
-			myfile = Me.Text
-			Len = Microsoft.VisualBasic.Len(myfile)
 			' The title is "ПРОГРАММА TERMST - [path]": the 20-character prefix ends at "[", so
 			' the path starts at 21 and Len - 21 drops the closing "]". A 30-character title
 			' yields 9 characters. The path comes back upper-cased, since the title was set with
 			' UCase.
-			myfile = Mid(Me.Text, 21, Len - 21)
+			myfile = Mid(Me.Text, 21, Len(Me.Text) - 21)
 			
 		End If
 		
 		
 		If myfile <> "" Then
 			
-			SaveFile.SaveFileProc((myfile))
+			SaveFile.SaveFileProc(myfile)
             If Err.Number <> 0 Then
                 MsgBox(ErrorToString(), vbExclamation, My.Application.Info.Title)
             Else
