@@ -7,9 +7,7 @@ Partial Class Nagrev
         ' there; a result file that cannot be read is reported and the results are hidden, so
         ' text from an earlier run is not shown as this run's.
         On Error Resume Next
-        Dim q As Integer
-        Dim [mybase] As String
-        Dim disk As Object
+        Dim resultName As String
         Dim power As Short = 0
         Dim kodd, ValCapt, nlamp, nlamb, ipr As Object
         Dim rettt As Short
@@ -66,7 +64,6 @@ Partial Class Nagrev
         vl67 = TextBox20.Text
 
         Call CFFN()
-        q = FreeFile()
         GB_res.Visible = True
         Command1.Visible = True
         ToolStripDropDownButton1.Visible = True
@@ -75,15 +72,14 @@ Partial Class Nagrev
         Command1.Visible = True
         ' The result file is expected in the root of C: after CFFN. If it is absent, CFFN runs
         ' once more with no further retry. A second miss makes every read below fail.
-        [mybase] = Dir("c:\nall.txt")
-        If [mybase] = "" Then
+        resultName = Dir("c:\nall.txt")
+        If resultName = "" Then
             Err.Clear()
             Call CFFN()
         End If
-        disk = "c:"
         ' File number 1 is hard-coded. It must not already be open anywhere else when this runs,
         ' or the open fails and none of the reads below replace the old results.
-        FileOpen(1, CStr(disk + "\nall.txt"), OpenMode.Input)
+        FileOpen(1, "c:\nall.txt", OpenMode.Input)
         wstr = LineInput(1)
         Text3.Text = Val(wstr) / 1000000.0#
         wstr = LineInput(1)
@@ -410,8 +406,7 @@ Partial Class Nagrev
     ''' </summary>
     Private Sub РасчетДопустимогоТокаТермическойСтойкостиToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles РасчетДопустимогоТокаТермическойСтойкостиToolStripMenuItem.Click
         Me.Text = UCase("Программа TERMST - [Новый проект]")
-        Dim Imya = My.Application.Info.DirectoryPath + "\TERMST_Resource\IshDan\NewPr3.termst"
-        Call OpenFileProc(Imya)
+        Call OpenFileProc(My.Application.Info.DirectoryPath + "\TERMST_Resource\IshDan\NewPr3.termst")
         Call ViborRasShemi()
         Call DemoMode()
     End Sub
@@ -421,8 +416,7 @@ Partial Class Nagrev
     ''' </summary>
     Private Sub РасчетИнтегралаДжоуляToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles РасчетИнтегралаДжоуляToolStripMenuItem.Click
         Me.Text = UCase("Программа TERMST - [Новый проект]")
-        Dim Imya = My.Application.Info.DirectoryPath + "\TERMST_Resource\IshDan\NewPr4.termst"
-        Call OpenFileProc(Imya)
+        Call OpenFileProc(My.Application.Info.DirectoryPath + "\TERMST_Resource\IshDan\NewPr4.termst")
         Call ViborRasShemi()
         Call DemoMode()
     End Sub
@@ -478,9 +472,8 @@ Partial Class Nagrev
     End Sub
 
     Private Sub HelpToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpToolStripButton.Click
-        ' Shell returns the process ID of the started notepad, and the handler does not wait for
-        ' it.
-        Dim RetVal As Object = Shell("notepad " + My.Application.Info.DirectoryPath + "\TERMST_Resource\Помощь.txt", AppWinStyle.NormalFocus)
+        ' Shell starts notepad and returns at once; the handler does not wait for it.
+        Shell("notepad " + My.Application.Info.DirectoryPath + "\TERMST_Resource\Помощь.txt", AppWinStyle.NormalFocus)
     End Sub
 End Class
 
