@@ -343,7 +343,6 @@ Partial Friend Class Nagrev
 		' order.
 		Combo4.Items.Add("Ввести параметры")
 		
-		Dim i As Integer = 0
 		com4 = 0
 		
 		On Error Resume Next
@@ -351,9 +350,7 @@ Partial Friend Class Nagrev
 		If Not Err.Number = 0 Then Return
 		On Error GoTo 0
 		Do While Not EOF(1)
-			wstr = LineInput(1)
-			Combo4.Items.Add(wstr)
-			i += 1
+			Combo4.Items.Add(LineInput(1))
 			com4 += 1
 		Loop
 		FileClose(1)
@@ -482,7 +479,6 @@ Partial Friend Class Nagrev
 
 	Public Sub EKRFileSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles EKRFileSave.Click
 		Dim tmpdata As String
-        Dim txtlng As Integer
 
 		On Error Resume Next
 
@@ -505,14 +501,12 @@ Partial Friend Class Nagrev
 			End If
 
 		Else
-			tmpdata = Me.Text
-            txtlng = Len(tmpdata)
             ' Takes the file path back out of the window title. "ПРОГРАММА TERMST - [" is 20
             ' characters, so the path starts at character 21, and the length len-21 drops the
             ' closing "]". A title of that prefix plus "C:\A.TERMST]" is 32 characters and gives
             ' Mid(…, 21, 11) = "C:\A.TERMST". The title has been through UCase, so the path comes
             ' back upper-cased. Any change to the title prefix must change 21 here as well.
-            tmpdata = Mid(Me.Text, 21, txtlng - 21)
+            tmpdata = Mid(Me.Text, 21, Len(Me.Text) - 21)
         End If
 
 		If Not tmpdata = "" Then
@@ -648,16 +642,14 @@ Partial Friend Class Nagrev
         ' UCase turns this into exactly "ПРОГРАММА TERMST - [НОВЫЙ ПРОЕКТ]", the text Save
         ' compares against, so Save will ask for a name.
         Me.Text = UCase("Программа TERMST - [Новый проект]")
-        Dim StartName As String = My.Application.Info.DirectoryPath & "\TERMST_Resource\IshDan\NewPr1.termst"
-        OpenFile.OpenFileProc(StartName)
+        OpenFile.OpenFileProc(My.Application.Info.DirectoryPath & "\TERMST_Resource\IshDan\NewPr1.termst")
         Call ViborRasShemi()
         Call DemoMode()
     End Sub
 
     Private Sub РасчетТермическиСтойкогоСеченияШиныToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles РасчетТермическиСтойкогоСеченияШиныToolStripMenuItem.Click
         Me.Text = UCase("Программа TERMST - [Новый проект]")
-        Dim StartName As String = My.Application.Info.DirectoryPath & "\TERMST_Resource\IshDan\NewPr2.termst"
-        OpenFile.OpenFileProc(StartName)
+        OpenFile.OpenFileProc(My.Application.Info.DirectoryPath & "\TERMST_Resource\IshDan\NewPr2.termst")
         Call ViborRasShemi()
         Call DemoMode()
     End Sub
