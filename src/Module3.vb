@@ -6,14 +6,12 @@ Module Module3
     ''' calls fixes each file's layout.
     ''' </summary>
     Sub CFFN()
-        Dim i As Short, wstr As String
-        Dim w1 As Object
-        Dim tsd2 As Object
+        Dim i As Short
+        Dim waitStart As Double
         Err.Clear()
         i = FreeFile()
-        wstr = "c:\nf51"
         ' Output mode replaces any earlier file with this run's values.
-        FileOpen(i, wstr, OpenMode.Output)
+        FileOpen(i, "c:\nf51", OpenMode.Output)
         PrintLine(i, vl511)
         PrintLine(i, vl512)
         PrintLine(i, vl513)
@@ -24,8 +22,7 @@ Module Module3
         FileClose(i)
 
         i = FreeFile()
-        wstr = "c:\nf3"
-        FileOpen(i, wstr, OpenMode.Output)
+        FileOpen(i, "c:\nf3", OpenMode.Output)
         PrintLine(i, vl31)
         PrintLine(i, vl32)
         PrintLine(i, vl33)
@@ -37,8 +34,7 @@ Module Module3
         FileClose(i)
 
         i = FreeFile()
-        wstr = "c:\nf6"
-        FileOpen(i, wstr, OpenMode.Output)
+        FileOpen(i, "c:\nf6", OpenMode.Output)
         PrintLine(i, vl61)
         PrintLine(i, vl62)
         PrintLine(i, vl63)
@@ -49,8 +45,7 @@ Module Module3
         FileClose(i)
 
         i = FreeFile()
-        wstr = "c:\nfis"
-        FileOpen(i, wstr, OpenMode.Output)
+        FileOpen(i, "c:\nfis", OpenMode.Output)
         PrintLine(i, is1)
         PrintLine(i, il1)
         PrintLine(i, il2)
@@ -58,22 +53,18 @@ Module Module3
         PrintLine(i, il4)
         FileClose(i)
 
-        w1 = 1
-        tsd2 = Timer
+        waitStart = Timer
         ' Timer starts again from 0 at midnight, and that ends the wait too.
-        Do While Timer < (tsd2 + w1) And Timer >= tsd2
+        Do While Timer < (waitStart + 1) And Timer >= waitStart
             Application.DoEvents()
         Loop
-        w1 = Timer
 
         ' Shell returns at once; the one-second pause after it does not wait for the solver to
         ' finish.
         Shell(My.Application.Info.DirectoryPath & "\TERMST_Resource\TERMST.exe", AppWinStyle.MinimizedFocus)
-        w1 = 1
-        tsd2 = Timer
-        Do While Timer < (tsd2 + w1) And Timer >= tsd2
+        waitStart = Timer
+        Do While Timer < (waitStart + 1) And Timer >= waitStart
             Application.DoEvents()
         Loop
-        w1 = Timer
     End Sub
 End Module
